@@ -7,8 +7,13 @@ Public Class CRC32
     Public Function GetCrc32(ByRef stream As System.IO.Stream, lenght As Long) As Integer
         stream.Seek(0, SeekOrigin.Begin)
         Dim byteInfo(0 To lenght - 1) As Byte
-        stream.Read(byteInfo, 0, byteInfo.Length)
-        Return GetCrc32(New MemoryStream(byteInfo))
+        Dim count As Integer = 0
+        Dim read As Integer
+        Do
+            read = stream.Read(byteInfo, count, byteInfo.Length - count)
+            count += read
+        Loop While read > 0 AndAlso count < byteInfo.Length
+        Return GetCrc32(New MemoryStream(byteInfo, 0, count))
     End Function
 
     Public Function GetCrc32(stream As Stream) As Integer

@@ -25,6 +25,7 @@ Public Class JobTests
         Dim stream As Stream = New MemoryStream(Text.Encoding.ASCII.GetBytes("123456789abc"))
         stream.Seek(0, SeekOrigin.End)
         Assert.Equal(&HCBF43926, New CRC32().GetCrc32(stream, 9))
+        Assert.Equal(&HCBF43926, New CRC32().GetCrc32(New MemoryStream(Text.Encoding.ASCII.GetBytes("123456789")), 20))
     End Sub
 
     <Fact>
