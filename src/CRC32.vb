@@ -20,7 +20,7 @@ Public Class CRC32
         ' Hashing always starts at byte zero, so the stream must be seekable.
         stream.Seek(0, SeekOrigin.Begin)
         Dim crc32Result As Integer = &HFFFFFFFF
-        Dim buffer(1024) As Byte
+        Dim buffer(BUFFER_SIZE) As Byte
         Dim readSize As Integer = BUFFER_SIZE
         Dim count As Integer = stream.Read(buffer, 0, readSize)
         Dim i As Integer
