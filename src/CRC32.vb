@@ -21,8 +21,7 @@ Public Class CRC32
         stream.Seek(0, SeekOrigin.Begin)
         Dim crc32Result As Integer = &HFFFFFFFF
         Dim buffer(BUFFER_SIZE) As Byte
-        Dim readSize As Integer = BUFFER_SIZE
-        Dim count As Integer = stream.Read(buffer, 0, readSize)
+        Dim count As Integer = stream.Read(buffer, 0, BUFFER_SIZE)
         Dim i As Integer
         Dim iLookup As Integer
         Dim tBuffer As Integer
@@ -36,7 +35,7 @@ Public Class CRC32
                 crc32Result = ((crc32Result And &HFFFFFF00) \ &H100) And &HFFFFFF
                 crc32Result = crc32Result Xor crc32Table(iLookup)
             Next i
-            count = stream.Read(buffer, 0, readSize)
+            count = stream.Read(buffer, 0, BUFFER_SIZE)
         Loop
         Return (Not (crc32Result))
     End Function
